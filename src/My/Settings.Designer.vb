@@ -43,6 +43,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=PhoneBookDB;User ID=phonebook;Password=phonebook")>  _
+        Public ReadOnly Property PhoneBookDBConnectionString() As String
+            Get
+                Return CType(Me("PhoneBookDBConnectionString"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

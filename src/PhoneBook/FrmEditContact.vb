@@ -7,7 +7,7 @@ Public Class FrmEditContact
 
     Private Sub ShowSelectedRecordInfo()
         Dim cn As New SqlClient.SqlConnection
-        cn.ConnectionString = "Data Source=dbserver.example\SQL2012;Initial Catalog=PhoneBookDB;Integrated Security=True;"
+        cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
         cn.Open()
 
         Dim cmd As New SqlClient.SqlCommand
@@ -115,7 +115,7 @@ Public Class FrmEditContact
         Try
 
             Dim cn As New SqlClient.SqlConnection
-            cn.ConnectionString = "Data Source=dbserver.example\SQL2012;Initial Catalog=PhoneBookDB;Integrated Security=True;"
+            cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
             cn.Open()
 
             Dim cmd As New SqlClient.SqlCommand

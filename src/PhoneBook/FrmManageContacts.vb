@@ -8,7 +8,7 @@ Public Class FrmManageContacts
 
     Private Sub FillGrid()
         Dim cn As New SqlConnection
-        cn.ConnectionString = "Data Source=dbhost.example\SQL2012;Initial Catalog=PhoneBookDB;Integrated Security=True;"
+        cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
         cn.Open()
 
         Dim cmd As New SqlCommand
@@ -51,7 +51,7 @@ Public Class FrmManageContacts
     Private Function DeleteRecord() As Boolean
         Try
             Dim cn As New SqlConnection
-            cn.ConnectionString = "Data Source=dbhost.example\SQL2012;Initial Catalog=PhoneBookDB;Integrated Security=True;"
+            cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
             cn.Open()
 
             Dim cmd = New SqlCommand

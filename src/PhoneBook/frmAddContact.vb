@@ -82,7 +82,7 @@ Public Class FrmAddContact
 
 
             Dim SqlConnection As New SqlConnection
-            SqlConnection.ConnectionString = "Data Source=db-server.example\SQL2012;Initial Catalog=PhoneBookDB;Integrated Security=True;"
+            SqlConnection.ConnectionString = My.Settings.PhoneBookDBConnectionString
 
             SqlConnection.Open()
 
