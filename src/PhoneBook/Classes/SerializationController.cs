@@ -8,6 +8,8 @@ namespace PhoneBook.Classes
     {
         private List<Person> people = new List<Person>();
 
+        public List<Person> People { get => people; set => people = value; }
+
         public void Save(string path)
         {
             //Open a file with the given path
@@ -15,14 +17,10 @@ namespace PhoneBook.Classes
             {
                 //Create the xml serialize with the source data
                 var root = new System.Xml.Serialization.XmlRootAttribute("People");
-                var serializer = new System.Xml.Serialization.XmlSerializer(typeof(Person), root);
+                var serializer = new System.Xml.Serialization.XmlSerializer(typeof(List<Person>), root);
 
-                //Each object will be serialized one by one with specific values in class
-                foreach (Person person in people)
-                {
-                    // Each person is written as its own People element onto the same writer.
-                    serializer.Serialize(w, person);
-                }
+                //The whole list is serialized as one People element, a Person element for each person
+                serializer.Serialize(w, people);
             }
         }
 
@@ -39,18 +37,10 @@ namespace PhoneBook.Classes
                 //Create the xml serializer with the source data from the reader
                 var root = new System.Xml.Serialization.XmlRootAttribute("People");
                 // The root name must match the one used in Save or Deserialize throws.
-                var serializer = new System.Xml.Serialization.XmlSerializer(typeof(Person), root);
+                var serializer = new System.Xml.Serialization.XmlSerializer(typeof(List<Person>), root);
 
-                //Each object will be saved one by one in this case, into the people, a Person List
-                //Untill there is no awaiting reader
-                do
-                {
-                    // Each call reads one People element; the loop then advances the reader to
-                    // look for the next.
-                    var obj = (Person)serializer.Deserialize(r);
-                    people.Add(obj);
-                }
-                while (r.Read());
+                //The People element holds the whole list, into the people, a Person List
+                people = (List<Person>)serializer.Deserialize(r);
             }
             catch
             {
