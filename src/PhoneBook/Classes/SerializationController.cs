@@ -8,7 +8,7 @@ namespace PhoneBook.Classes
     {
         private List<Person> people = new List<Person>();
 
-        public List<Person> People { get => people; set => people = value; }
+        public List<Person> People { get => people; }
 
         public void Save(string path)
         {
