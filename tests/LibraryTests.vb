@@ -21,9 +21,11 @@ Public Class LibraryTests
 
         saved.Save(folder)
         Dim loaded As New SerializationController
+        Dim held As New Person With {.Name = "Reza"}
+        loaded.People.Add(held)
         loaded.Load(folder & "\PhoneBook\settings.xml")
 
-        Assert.Equal(Fields(saved.People), Fields(loaded.People))
+        Assert.Equal(Fields({held}.Concat(saved.People)), Fields(loaded.People))
     End Sub
 
     <Fact>

@@ -39,8 +39,8 @@ namespace PhoneBook.Classes
                 // The root name must match the one used in Save or Deserialize throws.
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(List<Person>), root);
 
-                //The People element holds the whole list, into the people, a Person List
-                people = (List<Person>)serializer.Deserialize(r);
+                //The People element holds the whole list, added after the people already in the list
+                people.AddRange((List<Person>)serializer.Deserialize(r));
             }
             catch
             {
