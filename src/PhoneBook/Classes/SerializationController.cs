@@ -44,9 +44,9 @@ namespace PhoneBook.Classes
             }
             catch
             {
-                // Any failure ends the load quietly, keeping whatever people were already added
-                // before it.
-                return;
+                // A file that cannot be read ends the load with its error, and the list keeps
+                // only the people it held before.
+                throw;
             }
             finally
             {
