@@ -70,7 +70,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub EditShowsTheContactAndSavesItsChanges()
+    Public Sub EditShowsTheContactAndSavesItsChangesEachTime()
         Using form As New FrmEditContact With {.RowID = 1}
             form.Show()
             Assert.Equal({"1", "علی", "رضایی", "0211234567", "09121234567", "تهران"},
@@ -83,6 +83,10 @@ Public Class ContactTests
 
             Assert.Equal({Saved}, Answering(DialogResult.OK, AddressOf form.btnSave.PerformClick))
             Assert.Equal({"2|Sara|Karimi||09351234567||", "5|علی|Rezaei|0211234567|09121234567|تهران|2"}, Contacts())
+
+            form.txtFirstName.Text = "Ali"
+            Assert.Equal({Saved}, Answering(DialogResult.OK, AddressOf form.btnSave.PerformClick))
+            Assert.Equal({"2|Sara|Karimi||09351234567||", "5|Ali|Rezaei|0211234567|09121234567|تهران|2"}, Contacts())
         End Using
     End Sub
 

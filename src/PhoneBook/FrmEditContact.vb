@@ -81,7 +81,7 @@ Public Class FrmEditContact
         End If
 
 
-        If Not IsNumeric(txtMobileNumber.Text) Then
+        If Not txtMobileNumber.Text.All(Function(c) c >= "0"c AndAlso c <= "9"c) Then
             MsgBox("شماره موبایل صحیح نمی باشد، شماره موبایل الزاما باید از اعداد تشکیل شده باشد")
             txtMobileNumber.Focus()
             Return False
@@ -112,17 +112,17 @@ Public Class FrmEditContact
     End Sub
 
     Private Function UpdateRecord() As Boolean
+        Dim cn As New SqlClient.SqlConnection
         Try
 
-            Dim cn As New SqlClient.SqlConnection
             cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
             cn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = cn
 
-            ' The WHERE clause keys on @RowIDForEdit, the RowID the form was opened with, while
-            ' @RowID takes the code box, so editing that box changes the record's code.
+            ' The WHERE clause keys on @RowIDForEdit, the record's code when the form was opened or
+            ' last saved, while @RowID takes the code box, so editing that box changes the code.
             cmd.CommandText = "UPDATE PhoneBook SET RowID = @RowID, FirstName = @FirstName, LastName = @LastName, PhoneNumber = @PhoneNumber  , MobileNumber = @MobileNumber, Address = @Address, MaleOrFemale_ID = @MaleOrFemale_ID WHERE (RowID = @RowIDForEdit) "
 
             cmd.Connection = cn
@@ -148,12 +148,15 @@ Public Class FrmEditContact
             cmd.ExecuteNonQuery()
 
             cn.Close()
+            RowID = txtRowID.Text
 
             Return True
 
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False
+        Finally
+            cn.Close()
         End Try
 
     End Function

@@ -7,7 +7,7 @@ Public Class FrmManageContacts
     End Sub
 
     Private Sub FillGrid()
-        Dim cn As New SqlConnection
+        Using cn As New SqlConnection
         cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
         cn.Open()
 
@@ -27,6 +27,7 @@ Public Class FrmManageContacts
         ' Grid columns bind by DataPropertyName, so renaming a selected column leaves its grid
         ' column empty.
         DataGridView1.DataSource = dt
+        End Using
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
@@ -49,8 +50,8 @@ Public Class FrmManageContacts
     End Sub
 
     Private Function DeleteRecord() As Boolean
+        Dim cn As New SqlConnection
         Try
-            Dim cn As New SqlConnection
             cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
             cn.Open()
 
@@ -65,6 +66,8 @@ Public Class FrmManageContacts
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False
+        Finally
+            cn.Close()
         End Try
 
     End Function

@@ -55,7 +55,7 @@ Public Class FrmAddContact
             Return False
         End If
 
-        If Not IsNumeric(txtMobileNumber.Text) Then
+        If Not txtMobileNumber.Text.All(Function(c) c >= "0"c AndAlso c <= "9"c) Then
             MsgBox("شماره موبایل صحیح نمی باشد، شماره موبایل الزاما باید از اعداد تشکیل شده باشد")
             txtMobileNumber.Focus()
             Return False
@@ -78,10 +78,10 @@ Public Class FrmAddContact
     Private Function InsertRecord() As Boolean
 
 
+        Dim SqlConnection As New SqlConnection
         Try
 
 
-            Dim SqlConnection As New SqlConnection
             SqlConnection.ConnectionString = My.Settings.PhoneBookDBConnectionString
 
             SqlConnection.Open()
@@ -125,6 +125,8 @@ Public Class FrmAddContact
             ' success message from showing.
             MsgBox(ex.Message)
             Return False
+        Finally
+            SqlConnection.Close()
         End Try
 
     End Function
