@@ -8,25 +8,25 @@ Public Class FrmManageContacts
 
     Private Sub FillGrid()
         Using cn As New SqlConnection
-        cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
-        cn.Open()
+            cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
+            cn.Open()
 
-        Dim cmd As New SqlCommand
-        cmd.Connection = cn
-        ' Empty search text matches every contact with a non-null last name. LEFT JOIN keeps
-        ' contacts with no matching gender row, and their gender cell is blank. Wildcard
-        ' characters typed in the box still act as LIKE patterns.
-        cmd.CommandText = "SELECT P.RowID, P.FirstName, P.LastName, P.PhoneNumber, P.MobileNumber, P.Address, M.MaleOrFemale  FROM PhoneBook P LEFT JOIN MaleOrFemale M ON P.MaleOrFemale_ID = M.RowID WHERE (P.LastName LIKE N'%' + @SearchParam  + '%') "
-        cmd.Parameters.AddWithValue("@SearchParam", txtSearchLastName.Text)
+            Dim cmd As New SqlCommand
+            cmd.Connection = cn
+            ' Empty search text matches every contact with a non-null last name. LEFT JOIN keeps
+            ' contacts with no matching gender row, and their gender cell is blank. Wildcard
+            ' characters typed in the box still act as LIKE patterns.
+            cmd.CommandText = "SELECT P.RowID, P.FirstName, P.LastName, P.PhoneNumber, P.MobileNumber, P.Address, M.MaleOrFemale  FROM PhoneBook P LEFT JOIN MaleOrFemale M ON P.MaleOrFemale_ID = M.RowID WHERE (P.LastName LIKE N'%' + @SearchParam  + '%') "
+            cmd.Parameters.AddWithValue("@SearchParam", txtSearchLastName.Text)
 
-        Dim da = New SqlDataAdapter()
-        da.SelectCommand = cmd
-        Dim dt As New Data.DataTable()
-        da.Fill(dt)
-        cn.Close()
-        ' Grid columns bind by DataPropertyName, so renaming a selected column leaves its grid
-        ' column empty.
-        DataGridView1.DataSource = dt
+            Dim da = New SqlDataAdapter()
+            da.SelectCommand = cmd
+            Dim dt As New Data.DataTable()
+            da.Fill(dt)
+            cn.Close()
+            ' Grid columns bind by DataPropertyName, so renaming a selected column leaves its grid
+            ' column empty.
+            DataGridView1.DataSource = dt
         End Using
     End Sub
 
