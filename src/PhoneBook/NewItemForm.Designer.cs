@@ -34,9 +34,9 @@ namespace PhoneBook
             this.textBoxNewItemPhone = new System.Windows.Forms.TextBox();
             this.labelNewItemPhone = new System.Windows.Forms.Label();
             this.textBoxNewItemAddress = new System.Windows.Forms.TextBox();
-            this.label2 = new System.Windows.Forms.Label();
+            this.labelNewItemAddress = new System.Windows.Forms.Label();
             this.textBoxNewItemEmail = new System.Windows.Forms.TextBox();
-            this.labelNewItemEmai = new System.Windows.Forms.Label();
+            this.labelNewItemEmail = new System.Windows.Forms.Label();
             this.labelNewItemBirthday = new System.Windows.Forms.Label();
             this.dateTimePickerNewItemBirthday = new System.Windows.Forms.DateTimePicker();
             this.buttonNewItemSubmit = new System.Windows.Forms.Button();
@@ -83,14 +83,14 @@ namespace PhoneBook
             this.textBoxNewItemAddress.Size = new System.Drawing.Size(217, 20);
             this.textBoxNewItemAddress.TabIndex = 5;
             // 
-            // label2
+            // labelNewItemAddress
             // 
-            this.label2.AutoSize = true;
-            this.label2.Location = new System.Drawing.Point(11, 62);
-            this.label2.Name = "label2";
-            this.label2.Size = new System.Drawing.Size(45, 13);
-            this.label2.TabIndex = 4;
-            this.label2.Text = "Address";
+            this.labelNewItemAddress.AutoSize = true;
+            this.labelNewItemAddress.Location = new System.Drawing.Point(11, 62);
+            this.labelNewItemAddress.Name = "labelNewItemAddress";
+            this.labelNewItemAddress.Size = new System.Drawing.Size(45, 13);
+            this.labelNewItemAddress.TabIndex = 4;
+            this.labelNewItemAddress.Text = "Address";
             // 
             // textBoxNewItemEmail
             // 
@@ -99,14 +99,14 @@ namespace PhoneBook
             this.textBoxNewItemEmail.Size = new System.Drawing.Size(217, 20);
             this.textBoxNewItemEmail.TabIndex = 7;
             // 
-            // labelNewItemEmai
+            // labelNewItemEmail
             // 
-            this.labelNewItemEmai.AutoSize = true;
-            this.labelNewItemEmai.Location = new System.Drawing.Point(11, 88);
-            this.labelNewItemEmai.Name = "labelNewItemEmai";
-            this.labelNewItemEmai.Size = new System.Drawing.Size(32, 13);
-            this.labelNewItemEmai.TabIndex = 6;
-            this.labelNewItemEmai.Text = "Email";
+            this.labelNewItemEmail.AutoSize = true;
+            this.labelNewItemEmail.Location = new System.Drawing.Point(11, 88);
+            this.labelNewItemEmail.Name = "labelNewItemEmail";
+            this.labelNewItemEmail.Size = new System.Drawing.Size(32, 13);
+            this.labelNewItemEmail.TabIndex = 6;
+            this.labelNewItemEmail.Text = "Email";
             // 
             // labelNewItemBirthday
             // 
@@ -163,9 +163,9 @@ namespace PhoneBook
             this.Controls.Add(this.dateTimePickerNewItemBirthday);
             this.Controls.Add(this.labelNewItemBirthday);
             this.Controls.Add(this.textBoxNewItemEmail);
-            this.Controls.Add(this.labelNewItemEmai);
+            this.Controls.Add(this.labelNewItemEmail);
             this.Controls.Add(this.textBoxNewItemAddress);
-            this.Controls.Add(this.label2);
+            this.Controls.Add(this.labelNewItemAddress);
             this.Controls.Add(this.textBoxNewItemPhone);
             this.Controls.Add(this.labelNewItemPhone);
             this.Controls.Add(this.textBoxNewItemName);
@@ -185,9 +185,9 @@ namespace PhoneBook
         private System.Windows.Forms.TextBox textBoxNewItemPhone;
         private System.Windows.Forms.Label labelNewItemPhone;
         private System.Windows.Forms.TextBox textBoxNewItemAddress;
-        private System.Windows.Forms.Label label2;
+        private System.Windows.Forms.Label labelNewItemAddress;
         private System.Windows.Forms.TextBox textBoxNewItemEmail;
-        private System.Windows.Forms.Label labelNewItemEmai;
+        private System.Windows.Forms.Label labelNewItemEmail;
         private System.Windows.Forms.Label labelNewItemBirthday;
         private System.Windows.Forms.DateTimePicker dateTimePickerNewItemBirthday;
         private System.Windows.Forms.Button buttonNewItemSubmit;
