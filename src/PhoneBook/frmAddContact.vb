@@ -78,43 +78,43 @@ Public Class FrmAddContact
     Private Function InsertRecord() As Boolean
 
 
-        Dim SqlConnection As New SqlConnection
+        Dim cn As New SqlConnection
         Try
 
 
-            SqlConnection.ConnectionString = My.Settings.PhoneBookDBConnectionString
+            cn.ConnectionString = My.Settings.PhoneBookDBConnectionString
 
-            SqlConnection.Open()
+            cn.Open()
 
 
-            Dim SqlCommand As New SqlCommand
-            SqlCommand.Connection = SqlConnection
+            Dim cmd As New SqlCommand
+            cmd.Connection = cn
 
-            SqlCommand.CommandText = "INSERT INTO  PhoneBook (RowID, FirstName, LastName, PhoneNumber, MobileNumber, Address, MaleOrFemale_ID) VALUES (@RowID, @FirstName, @LastName, @PhoneNumber, @MobileNumber, @Address, @MaleOrFemale_ID) "
-            SqlCommand.Connection = SqlConnection
+            cmd.CommandText = "INSERT INTO  PhoneBook (RowID, FirstName, LastName, PhoneNumber, MobileNumber, Address, MaleOrFemale_ID) VALUES (@RowID, @FirstName, @LastName, @PhoneNumber, @MobileNumber, @Address, @MaleOrFemale_ID) "
+            cmd.Connection = cn
 
-            SqlCommand.Parameters.AddWithValue("@RowID", txtRowID.Text)
-            SqlCommand.Parameters.AddWithValue("@FirstName", txtFirstName.Text)
-            SqlCommand.Parameters.AddWithValue("@LastName", txtLastName.Text)
-            SqlCommand.Parameters.AddWithValue("@PhoneNumber", txtPhoneNumber.Text)
-            SqlCommand.Parameters.AddWithValue("@MobileNumber", txtMobileNumber.Text)
-            SqlCommand.Parameters.AddWithValue("@Address", txtAddress.Text)
+            cmd.Parameters.AddWithValue("@RowID", txtRowID.Text)
+            cmd.Parameters.AddWithValue("@FirstName", txtFirstName.Text)
+            cmd.Parameters.AddWithValue("@LastName", txtLastName.Text)
+            cmd.Parameters.AddWithValue("@PhoneNumber", txtPhoneNumber.Text)
+            cmd.Parameters.AddWithValue("@MobileNumber", txtMobileNumber.Text)
+            cmd.Parameters.AddWithValue("@Address", txtAddress.Text)
 
             ' Gender is stored as 1 for male and 2 for female. It is NULL when neither option is
             ' selected.
             If (rdoMale.Checked) Then
-                SqlCommand.Parameters.AddWithValue("@MaleOrFemale_ID", 1)
+                cmd.Parameters.AddWithValue("@MaleOrFemale_ID", 1)
             Else
                 If (rdoFemale.Checked) Then
-                    SqlCommand.Parameters.AddWithValue("@MaleOrFemale_ID", 2)
+                    cmd.Parameters.AddWithValue("@MaleOrFemale_ID", 2)
                 Else
-                    SqlCommand.Parameters.AddWithValue("@MaleOrFemale_ID", DBNull.Value)
+                    cmd.Parameters.AddWithValue("@MaleOrFemale_ID", DBNull.Value)
                 End If
             End If
 
-            SqlCommand.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
 
-            SqlConnection.Close()
+            cn.Close()
 
 
             Return True
@@ -126,7 +126,7 @@ Public Class FrmAddContact
             MsgBox(ex.Message)
             Return False
         Finally
-            SqlConnection.Close()
+            cn.Close()
         End Try
 
     End Function
