@@ -42,12 +42,6 @@ namespace PhoneBook.Classes
                 //The People element holds the whole list, added after the people already in the list
                 people.AddRange((List<Person>)serializer.Deserialize(r));
             }
-            catch
-            {
-                // A file that cannot be read ends the load with its error, and the list keeps
-                // only the people it held before.
-                throw;
-            }
             finally
             {
                 fs.Close();
